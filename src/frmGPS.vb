@@ -81,4 +81,8 @@ Public Class frmGPS
         End While
     End Sub
 
+    Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+    End Sub
+
 End Class

@@ -51,7 +51,7 @@ Partial Public Class main_frm
                 RegProf.CreateSubKey(s_csDriverID, "R2Name")
                 RegProf.WriteValue(s_csDriverID, "R2Name", "")
                 RegProf.CreateSubKey(s_csDriverID, "R3Name")
-                RegProf.WriteValue(s_csDriverID, "R3Name", "0")
+                RegProf.WriteValue(s_csDriverID, "R3Name", "")
                 RegProf.CreateSubKey(s_csDriverID, "R4Name")
                 RegProf.WriteValue(s_csDriverID, "R4Name", "")
                 RegProf.CreateSubKey(s_csDriverID, "R5Name")
@@ -180,6 +180,15 @@ Partial Public Class main_frm
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Runs only while connected. When the hub is gone, ends the connection as a second click of
+    ''' btnConnect does.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        IsConnected = HidDevice.IsConnected
+        If IsConnected = False Then btnConnect_Click(sender, e)
     End Sub
 
     ''' <summary>
@@ -334,6 +343,28 @@ Partial Public Class main_frm
 
     End Sub
 
+    Private Sub btnOn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOn.Click
+        r1on_Click(sender, e)
+        r2on_Click(sender, e)
+        r3on_Click(sender, e)
+        r4on_Click(sender, e)
+        r5on_Click(sender, e)
+        r6on_Click(sender, e)
+        r7on_Click(sender, e)
+        r8on_Click(sender, e)
+    End Sub
+
+    Private Sub btnOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOff.Click
+        r1off_Click(sender, e)
+        r2off_Click(sender, e)
+        r3off_Click(sender, e)
+        r4off_Click(sender, e)
+        r5off_Click(sender, e)
+        r6off_Click(sender, e)
+        r7off_Click(sender, e)
+        r8off_Click(sender, e)
+    End Sub
+
     Private Sub Focus_In_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Focus_In.MouseDown
 
         Dim fm, fs, fl, fr As Integer
@@ -410,6 +441,59 @@ Partial Public Class main_frm
         ' Refreshes the display from the profile after either mode, so a continuous move shows the
         ' stored position unchanged.
         txtCurrent.Text = GetLastPos()
+    End Sub
+
+    ''' <summary>
+    ''' Moves the focuser from the stored position to the target in one stepped move: &amp;H4C raises
+    ''' the stored position and &amp;H4E lowers it, the count goes high byte then low byte, at the speed
+    ''' the focus buttons use. Text that isn't a number sends nothing.
+    ''' </summary>
+    Private Sub gotoposition(ByVal target As String)
+        If IsNumeric(target) = False Then Exit Sub
+
+        Dim newpos As Integer = CInt(target)
+        Dim pos As Integer = GetLastPos()
+        Dim fs As Integer = &H4C
+        If newpos < pos Then fs = &H4E
+        Dim i As Integer = Math.Abs(newpos - pos)
+        Dim spd As Integer = 35 + (TrackBar1.Value * 2.15)
+
+        Dim status As Boolean = fillbuffer(fs, spd, Int(i / 256), i Mod 256)
+        HidDevice.Write(BufferOut)
+        emptybuffer()
+
+        UpdateRegPos(newpos)
+        txtCurrent.Text = GetLastPos()
+    End Sub
+
+    Private Sub btnGoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGoto.Click
+        gotoposition(txtNewPos.Text)
+    End Sub
+
+    Private Sub btnP1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnP1.Click
+        gotoposition(txtP1.Text)
+    End Sub
+
+    Private Sub btnP2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnP2.Click
+        gotoposition(txtP2.Text)
+    End Sub
+
+    Private Sub btnP3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnP3.Click
+        gotoposition(txtP3.Text)
+    End Sub
+
+    Private Sub btnP4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnP4.Click
+        gotoposition(txtP4.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Makes txtNewPos the stored position without moving the focuser.
+    ''' </summary>
+    Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
+        If IsNumeric(txtNewPos.Text) Then
+            UpdateRegPos(CInt(txtNewPos.Text))
+            txtCurrent.Text = GetLastPos()
+        End If
     End Sub
 
 End Class

@@ -654,6 +654,64 @@ Partial Public Class main_frm
 
     End Sub
 
+    ''' <summary>
+    ''' Fills the window from the profile keys that Form1_Load writes as defaults and savevalues stores.
+    ''' </summary>
+    Private Sub loadsettings()
+        Dim P As New ASCOM.Helper.Profile
+        P.DeviceTypeV = "Focuser"
+
+        TrackBar2.Value = P.GetValue(s_csDriverID, "H1")
+        TrackBar3.Value = P.GetValue(s_csDriverID, "H2")
+        TrackBar4.Value = P.GetValue(s_csDriverID, "H3")
+        TrackBar5.Value = P.GetValue(s_csDriverID, "H4")
+        TextBox7.Text = TrackBar2.Value
+        TextBox8.Text = TrackBar3.Value
+        TextBox9.Text = TrackBar4.Value
+        TextBox10.Text = TrackBar5.Value
+        txtH1Name.Text = P.GetValue(s_csDriverID, "H1Text")
+        txtH2Name.Text = P.GetValue(s_csDriverID, "H2Text")
+        txtH3Name.Text = P.GetValue(s_csDriverID, "H3Text")
+        txtH4Name.Text = P.GetValue(s_csDriverID, "H4Text")
+
+        txtFSpeed.Text = P.GetValue(s_csDriverID, "FSpeed")
+        TrackBar1.Value = 100 - txtFSpeed.Text
+        txtCurrent.Text = P.GetValue(s_csDriverID, "LastPos")
+        txtP1.Text = P.GetValue(s_csDriverID, "FP1")
+        txtP2.Text = P.GetValue(s_csDriverID, "FP2")
+        txtP3.Text = P.GetValue(s_csDriverID, "FP3")
+        txtP4.Text = P.GetValue(s_csDriverID, "FP4")
+
+        R1_Name.Text = P.GetValue(s_csDriverID, "R1Name")
+        R2_Name.Text = P.GetValue(s_csDriverID, "R2Name")
+        R3_Name.Text = P.GetValue(s_csDriverID, "R3Name")
+        R4_Name.Text = P.GetValue(s_csDriverID, "R4Name")
+        R5_Name.Text = P.GetValue(s_csDriverID, "R5Name")
+        R6_Name.Text = P.GetValue(s_csDriverID, "R6Name")
+        R7_Name.Text = P.GetValue(s_csDriverID, "R7Name")
+        R8_Name.Text = P.GetValue(s_csDriverID, "R8Name")
+
+        rdoStep.Checked = P.GetValue(s_csDriverID, "FMode") = "Step"
+        rdoCont.Checked = Not rdoStep.Checked
+        txtSteps.Text = P.GetValue(s_csDriverID, "FSteps")
+        chkSwap.Checked = P.GetValue(s_csDriverID, "Swap") = "1"
+    End Sub
+
+    ''' <summary>
+    ''' The focuser position kept in the profile; the device is never asked for it.
+    ''' </summary>
+    Private Function GetLastPos() As Integer
+        Dim P As New ASCOM.Helper.Profile
+        P.DeviceTypeV = "Focuser"
+        Return P.GetValue(s_csDriverID, "LastPos")
+    End Function
+
+    Private Sub UpdateRegPos(ByVal pos As Integer)
+        Dim P As New ASCOM.Helper.Profile
+        P.DeviceTypeV = "Focuser"
+        P.WriteValue(s_csDriverID, "LastPos", pos)
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         savevalues()
 
@@ -799,6 +857,19 @@ Partial Public Class main_frm
         ' exit program without saving
         Me.Close()
 
+    End Sub
+
+    Private Sub ConnectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectToolStripMenuItem.Click
+        btnConnect_Click(sender, e)
+    End Sub
+
+    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click
+        Dim gps As New frmGPS
+        gps.ShowDialog(Me)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        MessageBox.Show("Mount Hub Pro v1.5" & vbCrLf & "Control panel for the Mount Hub Pro relays, dew heaters and focuser.", "About Mount Hub Pro", MessageBoxButtons.OK)
     End Sub
 
     ''' <summary>
