@@ -1065,7 +1065,6 @@ Partial Class main_frm
 
     End Sub
 
-
     Friend WithEvents btnConnect As Button
     Friend WithEvents btnSave As Button
     Friend WithEvents btnExit As Button
