@@ -3,12 +3,12 @@ Imports System.Threading
 
 Public Class frmGPS
 
+    ' The worker that reads the port; a worker that is no longer this one stops.
+    Private Thread2 As Thread
+
     Private Sub frmGPS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
 
-        ' updategps sets control text from its own thread; this turns off the check that would
-        ' otherwise throw there.
-        Control.CheckForIllegalCrossThreadCalls = False
         Dim portName As String
         Dim ports As String()
 
@@ -27,62 +27,94 @@ Public Class frmGPS
     Private Sub btn_Start_Click(sender As System.Object, e As System.EventArgs) Handles btn_Start.Click
         If btn_Start.Text = "Update" Then
             btn_Start.Text = "Updating"
-            Dim Thread2 As New Thread(AddressOf updategps)
+            Thread2 = New Thread(AddressOf updategps)
+            Thread2.IsBackground = True
             Thread2.Start()
         Else
             btn_Start.Text = "Update"
+            Thread2 = Nothing
         End If
     End Sub
     Private Sub updategps()
-        btn_Start.Text = "&Updating"
+        Me.Invoke(New MethodInvoker(Sub() btn_Start.Text = "&Updating"))
 
         Dim getdata As Boolean = False
-        If sPort.IsOpen Then
-            sPort.Close()
-        End If
-        sPort.PortName = cbPort.Text
-        sPort.BaudRate = 4800
-        sPort.Parity = Parity.None
-        sPort.StopBits = StopBits.One
-        sPort.DataBits = 8
-
-        If Not sPort.IsOpen Then
-            sPort.Open()
-        End If
-
-        While True
-            Dim strarray() As String
-            Dim val As String = sPort.ReadLine()
-
-            strarray = Split(val, ",")
-            If Microsoft.VisualBasic.Left(strarray(0), 1) = "$" Then
-                ' Keeps at most 27 sentences, dropping the oldest first.
-                If ListBox1.Items.Count >= 27 Then
-                    ListBox1.Items.Remove(ListBox1.Items.Item(0))
+        ' A restarted worker waits here until the one before it has closed the port.
+        SyncLock sPort
+            Try
+                If sPort.IsOpen Then
+                    sPort.Close()
                 End If
-                ListBox1.Items.Add(val)
+                Me.Invoke(New MethodInvoker(Sub() sPort.PortName = cbPort.Text))
+                sPort.BaudRate = 4800
+                sPort.Parity = Parity.None
+                sPort.StopBits = StopBits.One
+                sPort.DataBits = 8
+                sPort.ReadTimeout = 1000
 
-            End If
+                If Not sPort.IsOpen Then
+                    sPort.Open()
+                End If
 
-            If Microsoft.VisualBasic.Left(strarray(0), 6) = "$GPGLL" Then
+                While True
+                    Dim strarray() As String
+                    Dim val As String = ""
+                    Try
+                        val = sPort.ReadLine()
+                    Catch ex As TimeoutException
+                    End Try
 
-                ' Field 1 is shown as received, unconverted.
-                txt_Lat.Text = strarray(1)
-                getdata = True
-            End If
+                    strarray = Split(val, ",")
+                    If Microsoft.VisualBasic.Left(strarray(0), 1) = "$" Then
+                        Me.Invoke(New MethodInvoker(Sub()
+                                                        ' Keeps at most 27 sentences, dropping the oldest first.
+                                                        If ListBox1.Items.Count >= 27 Then
+                                                            ListBox1.Items.Remove(ListBox1.Items.Item(0))
+                                                        End If
+                                                        ListBox1.Items.Add(val)
+                                                    End Sub))
 
-            ' The loop runs until a second click sets the text back to exactly "Update". ReadLine
-            ' blocks, so the stop only happens after the next line arrives.
-            If btn_Start.Text = "Update" Then
+                    End If
+
+                    If Microsoft.VisualBasic.Left(strarray(0), 6) = "$GPGLL" Then
+
+                        ' Fields 1 and 3, latitude and longitude, are shown as received, unconverted.
+                        Me.Invoke(New MethodInvoker(Sub()
+                                                        txt_Lat.Text = strarray(1)
+                                                        txt_Long.Text = strarray(3)
+                                                    End Sub))
+                        getdata = True
+                    End If
+
+                    ' The loop runs until a second click or closing the form replaces this worker.
+                    ' ReadLine waits at most a second, so the stop happens within a second even when
+                    ' no line arrives.
+                    If Thread2 IsNot Thread.CurrentThread Then
+                        sPort.Close()
+                        Thread.CurrentThread.Abort()
+                    End If
+                    Application.DoEvents()
+                End While
+            Catch ex As Exception
+                ' A port that is missing, busy or unplugged ends the run; a stopped run ends quietly.
+                If Thread2 Is Thread.CurrentThread Then
+                    Me.BeginInvoke(New MethodInvoker(Sub()
+                                                         btn_Start.Text = "Update"
+                                                         MessageBox.Show(Me, ex.Message, "Mount Hub Pro", MessageBoxButtons.OK)
+                                                     End Sub))
+                End If
+            Finally
                 sPort.Close()
-                Thread.CurrentThread.Abort()
-            End If
-            Application.DoEvents()
-        End While
+            End Try
+        End SyncLock
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmGPS_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Thread2 = Nothing
     End Sub
 
 End Class

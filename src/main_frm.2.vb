@@ -85,7 +85,7 @@ Partial Public Class main_frm
     End Sub
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-
+        If btnConnect.Text = "Connected" Then HidDevice.Close()
     End Sub
 
     Sub OnPlugged(ByVal pHandle As Integer)
@@ -131,6 +131,7 @@ Partial Public Class main_frm
             btnConnect.Text = "Connect"
             Timer1.Enabled = False
             DisableFormFontrols()
+            HidDevice.Close()
         Else
 
             Dim status As Boolean
@@ -145,11 +146,17 @@ Partial Public Class main_frm
                 HidDevice = HidDeviceList(0)
                 HidDevice.Open()
 
-                ' Keeps pumping window messages while waiting for the device. The loop only ends
-                ' once IsConnected turns true.
+                ' Keeps pumping window messages while waiting for the device, for at most five
+                ' seconds; a device that never reports connected is not used.
+                Dim waitUntil As Date = Now.AddSeconds(5)
                 Do
                     Application.DoEvents()
-                Loop While HidDevice.IsConnected = False
+                Loop While HidDevice.IsConnected = False And Now < waitUntil
+                If HidDevice.IsConnected = False Then
+                    HidDevice.Close()
+                    MessageBox.Show("No Mount Hub Pro Detected.", "Mount Hub Pro v1.5", MessageBoxButtons.OK)
+                    Exit Sub
+                End If
 
                 btnConnect.Text = "Connected"
                 EnableFormFontrols()
@@ -396,10 +403,10 @@ Partial Public Class main_frm
         Else
 
             If IsNumeric(txtSteps.Text) Then
-                Dim i As Integer = Convert.ToInt16(Me.txtSteps.Text)
+                Dim i As Double = CDbl(Me.txtSteps.Text)
 
-                ' The device receives the count as two bytes; the UI limits it to 1 to 999.
-                If i < 1 Or i > 999 Then
+                ' The device receives the count as two bytes; the UI limits it to whole numbers 1 to 999.
+                If i < 1 Or i > 999 Or i <> Int(i) Then
                     MessageBox.Show("Please enter a value between 1 and 999 in the Steps input field.", "Mount Hub Pro", MessageBoxButtons.OK)
                 Else
                     ' Splits the step count into two bytes, high then low. For example, 700 gives

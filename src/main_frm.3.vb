@@ -50,10 +50,10 @@ Partial Public Class main_frm
         ElseIf IsNumeric(txtSteps.Text) = True Then
             ' In step mode, non-numeric text sends nothing and leaves the stored position
             ' unchanged; only the display is refreshed below.
-            Dim my_num As Integer = Convert.ToInt16(txtSteps.Text)
-            ' Input is kept to 1..999, so zero and negatives are refused here before anything is
-            ' sent.
-            If my_num < 1 Or my_num > 999 Then
+            Dim my_num As Double = CDbl(txtSteps.Text)
+            ' Input is kept to whole numbers 1..999, so zero, negatives and fractions are refused
+            ' here before anything is sent.
+            If my_num < 1 Or my_num > 999 Or my_num <> Int(my_num) Then
                 MessageBox.Show("Please enter a value between 1 and 999 in the Steps input field.", "Mount Hub Pro", MessageBoxButtons.OK)
                 Exit Sub
             End If

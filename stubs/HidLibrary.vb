@@ -1,6 +1,7 @@
 ' Stand-in for the HID library and the Mount Hub Pro hub itself (the real library needs Windows DLLs).
 ' The folder named by HID_DEVICES holds one file per attached device, named VVVV_PPPP (vendor and
-' product ID in hex); each report written to a device is appended to its file as a line of hex bytes.
+' product ID in hex); each report written to a device while it is open is appended to its file as a
+' line of hex bytes.
 
 Namespace HidLibrary
 
@@ -20,7 +21,14 @@ Namespace HidLibrary
             devicePath = path
         End Sub
 
+        Private isOpen As Boolean
+
         Public Sub Open()
+            isOpen = True
+        End Sub
+
+        Public Sub Close()
+            isOpen = False
         End Sub
 
         Public ReadOnly Property IsConnected As Boolean
@@ -30,7 +38,7 @@ Namespace HidLibrary
         End Property
 
         Public Function Write(ByVal data As Byte()) As Boolean
-            If Not IsConnected Then Return False
+            If Not isOpen OrElse Not IsConnected Then Return False
             File.AppendAllText(devicePath, String.Join(" ", data.Select(Function(b) b.ToString("X2"))) & vbLf)
             Return True
         End Function

@@ -65,11 +65,12 @@ Public MustInherit Class WindowTest
     End Sub
 
     ''' <summary>Runs action, which opens a modal window; answer gets that window and closes it.</summary>
-    Protected Sub WithModal(ByVal action As Action, ByVal answer As Action(Of Form))
+    Friend Shared Sub WithModal(ByVal action As Action, ByVal answer As Action(Of Form))
+        Dim before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If f IsNot Window AndAlso f.Visible Then
+                                       If Not before.Contains(f) AndAlso f.Visible Then
                                            t.Stop()
                                            answer(f)
                                            Exit Sub
@@ -82,7 +83,7 @@ Public MustInherit Class WindowTest
     End Sub
 
     ''' <summary>The text of the message box that action shows, closed at once; Nothing if none.</summary>
-    Protected Function MessageFrom(ByVal action As Action) As String
+    Friend Shared Function MessageFrom(ByVal action As Action) As String
         Dim text As String = Nothing
         WithModal(action, Sub(f)
                               text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)

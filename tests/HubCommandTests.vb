@@ -119,6 +119,10 @@ Public Class HubCommandTests
         Assert.Equal("Please enter a value between 1 and 999 in the Steps input field.", MessageFrom(Sub() Press(Window.Focus_In)))
         Window.txtSteps.Text = "1000"
         Assert.Equal("Please enter a value between 1 and 999 in the Steps input field.", MessageFrom(Sub() Press(Window.Focus_Out)))
+        Window.txtSteps.Text = "2.5"
+        Assert.Equal("Please enter a value between 1 and 999 in the Steps input field.", MessageFrom(Sub() Press(Window.Focus_In)))
+        Window.txtSteps.Text = "40000"
+        Assert.Equal("Please enter a value between 1 and 999 in the Steps input field.", MessageFrom(Sub() Press(Window.Focus_Out)))
         Window.txtSteps.Text = "many"
         Assert.Null(MessageFrom(Sub() Press(Window.Focus_Out)))
         Assert.Empty(Sent())

@@ -159,16 +159,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub OptionsOpensTheGpsDialogAndOkClosesIt()
+    Public Sub OptionsOpensTheGpsDialogAndOkClosesItAndItsPort()
         Start()
-        Dim shown As Form = Nothing
+        Dim shown As frmGPS = Nothing
         WithModal(Sub() Window.OptionsToolStripMenuItem.PerformClick(),
                   Sub(f)
                       shown = f
-                      DirectCast(f, frmGPS).btnOK.PerformClick()
+                      shown.cbPort.Text = Environment.GetEnvironmentVariable("GPS_PORT")
+                      shown.btn_Start.PerformClick()
+                      WaitFor(Function() shown.sPort.IsOpen, 5)
+                      shown.btnOK.PerformClick()
                   End Sub)
-        Assert.IsType(Of frmGPS)(shown)
         Assert.False(shown.Visible)
+        WaitFor(Function() Not shown.sPort.IsOpen, 5)
+        Assert.False(shown.sPort.IsOpen)
     End Sub
 
 End Class
