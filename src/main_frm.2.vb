@@ -405,7 +405,8 @@ Partial Public Class main_frm
             If IsNumeric(txtSteps.Text) Then
                 Dim i As Double = CDbl(Me.txtSteps.Text)
 
-                ' The device receives the count as two bytes; the UI limits it to whole numbers 1 to 999.
+                ' The device receives the count as two bytes; the UI limits it to whole numbers 1
+                ' to 999.
                 If i < 1 Or i > 999 Or i <> Int(i) Then
                     MessageBox.Show("Please enter a value between 1 and 999 in the Steps input field.", "Mount Hub Pro", MessageBoxButtons.OK)
                 Else
