@@ -4,7 +4,7 @@ Imports System.Threading
 Public Class frmGPS
 
     ' The worker that reads the port; a worker that is no longer this one stops.
-    Private Thread2 As Thread
+    Private reader As Thread
 
     Private Sub frmGPS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
@@ -27,12 +27,12 @@ Public Class frmGPS
     Private Sub btn_Start_Click(sender As System.Object, e As System.EventArgs) Handles btn_Start.Click
         If btn_Start.Text = "Update" Then
             btn_Start.Text = "Updating"
-            Thread2 = New Thread(AddressOf updategps)
-            Thread2.IsBackground = True
-            Thread2.Start()
+            reader = New Thread(AddressOf updategps)
+            reader.IsBackground = True
+            reader.Start()
         Else
             btn_Start.Text = "Update"
-            Thread2 = Nothing
+            reader = Nothing
         End If
     End Sub
     Private Sub updategps()
@@ -89,7 +89,7 @@ Public Class frmGPS
                     ' The loop runs until a second click or closing the form replaces this worker.
                     ' ReadLine waits at most a second, so the stop happens within a second even when
                     ' no line arrives.
-                    If Thread2 IsNot Thread.CurrentThread Then
+                    If reader IsNot Thread.CurrentThread Then
                         sPort.Close()
                         Thread.CurrentThread.Abort()
                     End If
@@ -97,7 +97,7 @@ Public Class frmGPS
                 End While
             Catch ex As Exception
                 ' A port that is missing, busy or unplugged ends the run; a stopped run ends quietly.
-                If Thread2 Is Thread.CurrentThread Then
+                If reader Is Thread.CurrentThread Then
                     Me.BeginInvoke(New MethodInvoker(Sub()
                                                          btn_Start.Text = "Update"
                                                          MessageBox.Show(Me, ex.Message, "Mount Hub Pro", MessageBoxButtons.OK)
@@ -114,7 +114,7 @@ Public Class frmGPS
     End Sub
 
     Private Sub frmGPS_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Thread2 = Nothing
+        reader = Nothing
     End Sub
 
 End Class

@@ -3,12 +3,12 @@ Imports System.Threading
 Partial Public Class main_frm
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub main_frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MenuStrip1.ForeColor = Color.White
         pb_dv.Visible = True
         pb_nv.Visible = False
 
-        DisableFormFontrols()
+        DisableFormControls()
 
         Dim RegProf As New ASCOM.Helper.Profile
         Dim LastPos As Integer
@@ -84,7 +84,7 @@ Partial Public Class main_frm
 
     End Sub
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub main_frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If btnConnect.Text = "Connected" Then HidDevice.Close()
     End Sub
 
@@ -130,14 +130,14 @@ Partial Public Class main_frm
         If btnConnect.Text = "Connected" Then
             btnConnect.Text = "Connect"
             Timer1.Enabled = False
-            DisableFormFontrols()
+            DisableFormControls()
             HidDevice.Close()
         Else
 
             Dim status As Boolean
 
             ' Looks for the hub by USB vendor and product ID; only the first device found is used.
-            HidDeviceList = HidDevices.Enumerate(&H12BF, &HFF03)
+            HidDeviceList = HidDevices.Enumerate(VendorID, ProductID)
             If HidDeviceList.Length = 0 Then
                 MessageBox.Show("No Mount Hub Pro Detected.", "Mount Hub Pro v1.5", MessageBoxButtons.OK)
                 Exit Sub
@@ -159,7 +159,7 @@ Partial Public Class main_frm
                 End If
 
                 btnConnect.Text = "Connected"
-                EnableFormFontrols()
+                EnableFormControls()
 
                 ' Sends the four heater levels right after connecting so the device matches the
                 ' sliders. TrackBar5 to TrackBar2 map to commands &H48 to &H4B in that order, and

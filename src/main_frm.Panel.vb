@@ -33,7 +33,7 @@ Partial Public Class main_frm
         ' Maps the trackbar to the speed byte sent with each move. Value 0 (shown as 100% speed)
         ' gives 35, Value 100 (shown as 0%) gives 35 + 215 = 250, and Value 50 gives 142.5, which
         ' CInt rounds to even as 142. A higher displayed speed sends a lower byte.
-        Dim tempVal As Integer = CInt(35 + (TrackBar1.Value * 2.15))
+        Dim spd As Integer = CInt(35 + (TrackBar1.Value * 2.15))
         ' this sets the speed according to the trackbar position
 
         Dim sent As Boolean
@@ -42,7 +42,7 @@ Partial Public Class main_frm
         ' Continuous mode sends only a start command with the speed, and hi and low stay 0. The
         ' matching stop is sent from Focus_Out_MouseUp; nothing in this handler stops the motor.
         If rdoCont.Checked = True Then
-            sent = fillbuffer(dir_on, tempVal, 0, 0)
+            sent = fillbuffer(dir_on, spd, 0, 0)
             ' Every command in this form goes through the same fill, write, empty sequence on the
             ' shared BufferOut.
             HidDevice.Write(BufferOut)
@@ -70,7 +70,7 @@ Partial Public Class main_frm
             ' Step moves use dir_pls, so with chkSwap ticked this sends code 76 and the position
             ' is decremented below. The direction and the position bookkeeping have to change
             ' together.
-            sent = fillbuffer(dir_pls, tempVal, CByte(hi), CByte(low))
+            sent = fillbuffer(dir_pls, spd, CByte(hi), CByte(low))
             HidDevice.Write(BufferOut)
             emptybuffer()
 
@@ -655,7 +655,7 @@ Partial Public Class main_frm
     End Sub
 
     ''' <summary>
-    ''' Fills the window from the profile keys that Form1_Load writes as defaults and savevalues stores.
+    ''' Fills the window from the profile keys that main_frm_Load writes as defaults and savevalues stores.
     ''' </summary>
     Private Sub loadsettings()
         Dim P As New ASCOM.Helper.Profile
@@ -726,7 +726,7 @@ Partial Public Class main_frm
     ''' Enables the controls that send commands to the hub. btnConnect, btnSave, btnExit, TrackBar1,
     ''' txtSteps and the mode controls are not touched here, so they keep their own state.
     ''' </summary>
-    Private Sub EnableFormFontrols()
+    Private Sub EnableFormControls()
 
         r1on.Enabled = True
         r2on.Enabled = True
@@ -790,10 +790,10 @@ Partial Public Class main_frm
     End Sub
 
     ''' <summary>
-    ''' Counterpart of EnableFormFontrols with the same list of controls. Keep both lists in step so
+    ''' Counterpart of EnableFormControls with the same list of controls. Keep both lists in step so
     ''' that no command control stays enabled after the others are disabled.
     ''' </summary>
-    Private Sub DisableFormFontrols()
+    Private Sub DisableFormControls()
 
         r1on.Enabled = False
         r2on.Enabled = False
