@@ -38,7 +38,6 @@ Public Class frmGPS
     Private Sub updategps()
         Me.Invoke(New MethodInvoker(Sub() btn_Start.Text = "&Updating"))
 
-        Dim getdata As Boolean = False
         ' A restarted worker waits here until the one before it has closed the port.
         SyncLock sPort
             Try
@@ -83,7 +82,6 @@ Public Class frmGPS
                                                         txt_Lat.Text = strarray(1)
                                                         txt_Long.Text = strarray(3)
                                                     End Sub))
-                        getdata = True
                     End If
 
                     ' The loop runs until a second click or closing the form replaces this worker.

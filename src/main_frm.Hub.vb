@@ -134,8 +134,6 @@ Partial Public Class main_frm
             HidDevice.Close()
         Else
 
-            Dim status As Boolean
-
             ' Looks for the hub by USB vendor and product ID; only the first device found is used.
             HidDeviceList = HidDevices.Enumerate(VendorID, ProductID)
             If HidDeviceList.Length = 0 Then
@@ -164,16 +162,16 @@ Partial Public Class main_frm
                 ' Sends the four heater levels right after connecting so the device matches the
                 ' sliders. TrackBar5 to TrackBar2 map to commands &H48 to &H4B in that order, and
                 ' each value must fit in a byte.
-                status = fillbuffer(&H48, TrackBar5.Value, 0, 0)
+                fillbuffer(&H48, TrackBar5.Value, 0, 0)
                 HidDevice.Write(BufferOut)
                 emptybuffer()
-                status = fillbuffer(&H49, TrackBar4.Value, 0, 0)
+                fillbuffer(&H49, TrackBar4.Value, 0, 0)
                 HidDevice.Write(BufferOut)
                 emptybuffer()
-                status = fillbuffer(&H4A, TrackBar3.Value, 0, 0)
+                fillbuffer(&H4A, TrackBar3.Value, 0, 0)
                 HidDevice.Write(BufferOut)
                 emptybuffer()
-                status = fillbuffer(&H4B, TrackBar2.Value, 0, 0)
+                fillbuffer(&H4B, TrackBar2.Value, 0, 0)
                 HidDevice.Write(BufferOut)
                 emptybuffer()
 
@@ -205,54 +203,42 @@ Partial Public Class main_frm
     ''' </summary>
     Private Sub r1off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r1off.Click
 
-        Dim status As Boolean
-
-        status = fillbuffer(&H63, &H0, &H0, &H0)
+        fillbuffer(&H63, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R1LED.FillColor = Color.Red
     End Sub
 
     Private Sub r1on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r1on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H64, &H0, &H0, &H0)
+        fillbuffer(&H64, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R1LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r2off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r2off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H61, &H0, &H0, &H0)
+        fillbuffer(&H61, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R2LED.FillColor = Color.Red
     End Sub
 
     Private Sub r2on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r2on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H62, &H0, &H0, &H0)
+        fillbuffer(&H62, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R2LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r3off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r3off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5F, &H0, &H0, &H0)
+        fillbuffer(&H5F, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R3LED.FillColor = Color.Red
     End Sub
 
     Private Sub r3on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r3on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H60, &H0, &H0, &H0)
+        fillbuffer(&H60, &H0, &H0, &H0)
 
         HidDevice.Write(BufferOut)
         emptybuffer()
@@ -260,90 +246,70 @@ Partial Public Class main_frm
     End Sub
 
     Private Sub r4off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r4off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5D, &H0, &H0, &H0)
+        fillbuffer(&H5D, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R4LED.FillColor = Color.Red
     End Sub
 
     Private Sub r4on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r4on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5E, &H0, &H0, &H0)
+        fillbuffer(&H5E, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R4LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r5off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r5off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5B, &H0, &H0, &H0)
+        fillbuffer(&H5B, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R5LED.FillColor = Color.Red
     End Sub
 
     Private Sub r5on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r5on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5C, &H0, &H0, &H0)
+        fillbuffer(&H5C, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R5LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r6off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r6off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H59, &H0, &H0, &H0)
+        fillbuffer(&H59, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R6LED.FillColor = Color.Red
     End Sub
 
     Private Sub r6on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r6on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H5A, &H0, &H0, &H0)
+        fillbuffer(&H5A, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R6LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r7off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r7off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H57, &H0, &H0, &H0)
+        fillbuffer(&H57, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R7LED.FillColor = Color.Red
     End Sub
 
     Private Sub r7on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r7on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H58, &H0, &H0, &H0)
+        fillbuffer(&H58, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R7LED.FillColor = Color.DarkGreen
     End Sub
 
     Private Sub r8off_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r8off.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H55, &H0, &H0, &H0)
+        fillbuffer(&H55, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R8LED.FillColor = Color.Red
     End Sub
 
     Private Sub r8on_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r8on.Click
-        Dim status As Boolean
-
-        status = fillbuffer(&H56, &H0, &H0, &H0)
+        fillbuffer(&H56, &H0, &H0, &H0)
         HidDevice.Write(BufferOut)
         emptybuffer()
         R8LED.FillColor = Color.DarkGreen
@@ -374,36 +340,31 @@ Partial Public Class main_frm
 
     Private Sub Focus_In_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Focus_In.MouseDown
 
-        Dim fm, fs, fl, fr As Integer
+        Dim fs, fr As Integer
 
         ' chkSwap exchanges each pair of direction codes, so this button drives the opposite way
         ' in both continuous and stepped mode.
         If chkSwap.Checked Then
-            fm = &H4E
             fs = &H4C
-            fl = &H50
             fr = &H52
         Else
-            fm = &H4C
             fs = &H4E
-            fl = &H52
             fr = &H50
         End If
 
-        Dim status As Boolean
         ' Speed byte runs from 35 upward. The Double result is rounded to Integer: 50 gives 142.5,
         ' which rounds to 142, and 100 gives 250. fillbuffer takes Byte, so any TrackBar1 value
         ' above 102 would exceed 255 and fail the conversion.
         Dim spd As Integer = 35 + (TrackBar1.Value * 2.15)
 
         If rdoCont.Checked = True Then
-            status = fillbuffer(fr, spd, 0, 0)
+            fillbuffer(fr, spd, 0, 0)
             HidDevice.Write(BufferOut)
             emptybuffer()
         Else
 
             If IsNumeric(txtSteps.Text) Then
-                Dim i As Double = CDbl(Me.txtSteps.Text)
+                Dim i As Double = Me.txtSteps.Text
 
                 ' The device receives the count as two bytes; the UI limits it to whole numbers 1
                 ' to 999.
@@ -422,7 +383,7 @@ Partial Public Class main_frm
                         lsb = i
                     End If
 
-                    status = fillbuffer(fs, spd, msb, lsb)
+                    fillbuffer(fs, spd, msb, lsb)
 
                     HidDevice.Write(BufferOut)
                     emptybuffer()
@@ -459,14 +420,14 @@ Partial Public Class main_frm
     Private Sub gotoposition(ByVal target As String)
         If IsNumeric(target) = False Then Exit Sub
 
-        Dim newpos As Integer = CInt(target)
+        Dim newpos As Integer = target
         Dim pos As Integer = GetLastPos()
         Dim fs As Integer = &H4C
         If newpos < pos Then fs = &H4E
         Dim i As Integer = Math.Abs(newpos - pos)
         Dim spd As Integer = 35 + (TrackBar1.Value * 2.15)
 
-        Dim status As Boolean = fillbuffer(fs, spd, Int(i / 256), i Mod 256)
+        fillbuffer(fs, spd, Int(i / 256), i Mod 256)
         HidDevice.Write(BufferOut)
         emptybuffer()
 
@@ -499,7 +460,7 @@ Partial Public Class main_frm
     ''' </summary>
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
         If IsNumeric(txtNewPos.Text) Then
-            UpdateRegPos(CInt(txtNewPos.Text))
+            UpdateRegPos(txtNewPos.Text)
             txtCurrent.Text = GetLastPos()
         End If
     End Sub

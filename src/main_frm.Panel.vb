@@ -18,31 +18,26 @@ Partial Public Class main_frm
     Private Sub Focus_Out_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Focus_Out.MouseDown
         ' The direction codes depend on chkSwap, so the same button moves the motor the other way
         ' when the box is ticked. The pairs 76/78 and 80/82 simply trade places.
-        Dim dir_min, dir_pls, dir_off, dir_on As Integer
+        Dim dir_pls, dir_on As Integer
         If chkSwap.Checked = True Then
-            dir_min = 76
             dir_pls = 78
-            dir_off = 82
             dir_on = 80
         Else
-            dir_min = 78
             dir_pls = 76
-            dir_off = 80
             dir_on = 82
         End If
         ' Maps the trackbar to the speed byte sent with each move. Value 0 (shown as 100% speed)
         ' gives 35, Value 100 (shown as 0%) gives 35 + 215 = 250, and Value 50 gives 142.5, which
-        ' CInt rounds to even as 142. A higher displayed speed sends a lower byte.
-        Dim spd As Integer = CInt(35 + (TrackBar1.Value * 2.15))
+        ' rounds to even as 142 on the way to Integer. A higher displayed speed sends a lower byte.
+        Dim spd As Integer = 35 + (TrackBar1.Value * 2.15)
         ' this sets the speed according to the trackbar position
 
-        Dim sent As Boolean
         Dim hi As Integer
         Dim low As Integer
         ' Continuous mode sends only a start command with the speed, and hi and low stay 0. The
         ' matching stop is sent from Focus_Out_MouseUp; nothing in this handler stops the motor.
         If rdoCont.Checked = True Then
-            sent = fillbuffer(dir_on, spd, 0, 0)
+            fillbuffer(dir_on, spd, 0, 0)
             ' Every command in this form goes through the same fill, write, empty sequence on the
             ' shared BufferOut.
             HidDevice.Write(BufferOut)
@@ -50,7 +45,7 @@ Partial Public Class main_frm
         ElseIf IsNumeric(txtSteps.Text) = True Then
             ' In step mode, non-numeric text sends nothing and leaves the stored position
             ' unchanged; only the display is refreshed below.
-            Dim my_num As Double = CDbl(txtSteps.Text)
+            Dim my_num As Double = txtSteps.Text
             ' Input is kept to whole numbers 1..999, so zero, negatives and fractions are refused
             ' here before anything is sent.
             If my_num < 1 Or my_num > 999 Or my_num <> Int(my_num) Then
@@ -60,7 +55,7 @@ Partial Public Class main_frm
 
             ' Splits the count into high and low bytes. For example, 700 gives hi = 2 and low =
             ' 700 - 512 = 188. For counts under 256, hi is 0 and low is the count itself. Both
-            ' CByte calls stay in range because the count is at most 999.
+            ' bytes stay in range because the count is at most 999.
             hi = Int(my_num / 256)
             low = Abs(my_num - (256 * hi))
             If my_num < 256 Then
@@ -70,7 +65,7 @@ Partial Public Class main_frm
             ' Step moves use dir_pls, so with chkSwap ticked this sends code 76 and the position
             ' is decremented below. The direction and the position bookkeeping have to change
             ' together.
-            sent = fillbuffer(dir_pls, spd, CByte(hi), CByte(low))
+            fillbuffer(dir_pls, spd, hi, low)
             HidDevice.Write(BufferOut)
             emptybuffer()
 
@@ -97,7 +92,7 @@ Partial Public Class main_frm
     ''' </summary>
     Private Sub Focus_Out_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Focus_Out.MouseUp
         If rdoCont.Checked = True Then
-            Dim sent As Boolean = fillbuffer(79, 0, 0, 0)
+            fillbuffer(79, 0, 0, 0)
             HidDevice.Write(BufferOut)
             emptybuffer()
         End If
@@ -110,7 +105,7 @@ Partial Public Class main_frm
     Private Sub Focus_In_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Focus_In.MouseUp
 
         If rdoCont.Checked = True Then
-            Dim sent As Boolean = fillbuffer(81, 0, 0, 0)
+            fillbuffer(81, 0, 0, 0)
             HidDevice.Write(BufferOut)
             emptybuffer()
         End If
@@ -150,18 +145,18 @@ Partial Public Class main_frm
     ''' Keeps txtFSpeed in step with the inverted trackbar; for example, Value 30 shows 70.
     ''' </summary>
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
-        txtFSpeed.Text = CStr(100 - TrackBar1.Value)
+        txtFSpeed.Text = 100 - TrackBar1.Value
     End Sub
 
     ''' <summary>
     ''' The heater level is sent on mouse release rather than during Scroll, so a drag sends one
     ''' command with the final value instead of one per tick. Codes 75, 74, 73 and 72 address
-    ''' heaters 1 to 4 on TrackBar2 to TrackBar5. CByte needs the value within 0..255, and the
+    ''' heaters 1 to 4 on TrackBar2 to TrackBar5. A byte holds 0..255, and the
     ''' presets use 0..100.
     ''' </summary>
     Private Sub TrackBar2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar2.MouseUp
 
-        Dim sent As Boolean = fillbuffer(75, CByte(TrackBar2.Value), 0, 0)
+        fillbuffer(75, TrackBar2.Value, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -176,7 +171,7 @@ Partial Public Class main_frm
 
     Private Sub TrackBar3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar3.MouseUp
 
-        Dim sent As Boolean = fillbuffer(74, CByte(TrackBar3.Value), 0, 0)
+        fillbuffer(74, TrackBar3.Value, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -188,7 +183,7 @@ Partial Public Class main_frm
 
     Private Sub TrackBar4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar4.MouseUp
 
-        Dim sent As Boolean = fillbuffer(73, CByte(TrackBar4.Value), 0, 0)
+        fillbuffer(73, TrackBar4.Value, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -200,7 +195,7 @@ Partial Public Class main_frm
 
     Private Sub TrackBar5_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar5.MouseUp
 
-        Dim sent As Boolean = fillbuffer(72, CByte(TrackBar5.Value), 0, 0)
+        fillbuffer(72, TrackBar5.Value, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -218,7 +213,7 @@ Partial Public Class main_frm
     Private Sub heater1_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles heater1_0.Click
         TrackBar2.Value = 0
         TextBox7.Text = TrackBar2.Value
-        Dim sent As Boolean = fillbuffer(75, 0, 0, 0)
+        fillbuffer(75, 0, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -227,7 +222,7 @@ Partial Public Class main_frm
 
         TrackBar2.Value = 25
         TextBox7.Text = TrackBar2.Value
-        Dim sent As Boolean = fillbuffer(75, 25, 0, 0)
+        fillbuffer(75, 25, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -237,7 +232,7 @@ Partial Public Class main_frm
 
         TrackBar2.Value = 50
         TextBox7.Text = TrackBar2.Value
-        Dim sent As Boolean = fillbuffer(75, 50, 0, 0)
+        fillbuffer(75, 50, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -247,7 +242,7 @@ Partial Public Class main_frm
 
         TrackBar2.Value = 75
         TextBox7.Text = TrackBar2.Value
-        Dim sent As Boolean = fillbuffer(75, 75, 0, 0)
+        fillbuffer(75, 75, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -256,7 +251,7 @@ Partial Public Class main_frm
 
         TrackBar2.Value = 100
         TextBox7.Text = TrackBar2.Value
-        Dim sent As Boolean = fillbuffer(75, 100, 0, 0)
+        fillbuffer(75, 100, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -265,7 +260,7 @@ Partial Public Class main_frm
 
         TrackBar3.Value = 0
         TextBox8.Text = TrackBar3.Value
-        Dim sent As Boolean = fillbuffer(74, 0, 0, 0)
+        fillbuffer(74, 0, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -274,7 +269,7 @@ Partial Public Class main_frm
 
         TrackBar3.Value = 25
         TextBox8.Text = TrackBar3.Value
-        Dim sent As Boolean = fillbuffer(74, 25, 0, 0)
+        fillbuffer(74, 25, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -283,7 +278,7 @@ Partial Public Class main_frm
 
         TrackBar3.Value = 50
         TextBox8.Text = TrackBar3.Value
-        Dim sent As Boolean = fillbuffer(74, 50, 0, 0)
+        fillbuffer(74, 50, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -292,7 +287,7 @@ Partial Public Class main_frm
 
         TrackBar3.Value = 75
         TextBox8.Text = TrackBar3.Value
-        Dim sent As Boolean = fillbuffer(74, 75, 0, 0)
+        fillbuffer(74, 75, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -301,7 +296,7 @@ Partial Public Class main_frm
 
         TrackBar3.Value = 100
         TextBox8.Text = TrackBar3.Value
-        Dim sent As Boolean = fillbuffer(74, 100, 0, 0)
+        fillbuffer(74, 100, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -310,7 +305,7 @@ Partial Public Class main_frm
 
         TrackBar4.Value = 0
         TextBox9.Text = TrackBar4.Value
-        Dim sent As Boolean = fillbuffer(73, 0, 0, 0)
+        fillbuffer(73, 0, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -319,7 +314,7 @@ Partial Public Class main_frm
 
         TrackBar4.Value = 25
         TextBox9.Text = TrackBar4.Value
-        Dim sent As Boolean = fillbuffer(73, 25, 0, 0)
+        fillbuffer(73, 25, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -328,7 +323,7 @@ Partial Public Class main_frm
 
         TrackBar4.Value = 50
         TextBox9.Text = TrackBar4.Value
-        Dim sent As Boolean = fillbuffer(73, 50, 0, 0)
+        fillbuffer(73, 50, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -337,7 +332,7 @@ Partial Public Class main_frm
 
         TrackBar4.Value = 75
         TextBox9.Text = TrackBar4.Value
-        Dim sent As Boolean = fillbuffer(73, 75, 0, 0)
+        fillbuffer(73, 75, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -346,7 +341,7 @@ Partial Public Class main_frm
 
         TrackBar4.Value = 100
         TextBox9.Text = TrackBar4.Value
-        Dim sent As Boolean = fillbuffer(73, 100, 0, 0)
+        fillbuffer(73, 100, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -355,7 +350,7 @@ Partial Public Class main_frm
 
         TrackBar5.Value = 0
         TextBox10.Text = TrackBar5.Value
-        Dim sent As Boolean = fillbuffer(72, 0, 0, 0)
+        fillbuffer(72, 0, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -364,7 +359,7 @@ Partial Public Class main_frm
 
         TrackBar5.Value = 25
         TextBox10.Text = TrackBar5.Value
-        Dim sent As Boolean = fillbuffer(72, 25, 0, 0)
+        fillbuffer(72, 25, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -373,7 +368,7 @@ Partial Public Class main_frm
 
         TrackBar5.Value = 50
         TextBox10.Text = TrackBar5.Value
-        Dim sent As Boolean = fillbuffer(72, 50, 0, 0)
+        fillbuffer(72, 50, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -382,7 +377,7 @@ Partial Public Class main_frm
 
         TrackBar5.Value = 75
         TextBox10.Text = TrackBar5.Value
-        Dim sent As Boolean = fillbuffer(72, 75, 0, 0)
+        fillbuffer(72, 75, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
@@ -391,7 +386,7 @@ Partial Public Class main_frm
 
         TrackBar5.Value = 100
         TextBox10.Text = TrackBar5.Value
-        Dim sent As Boolean = fillbuffer(72, 100, 0, 0)
+        fillbuffer(72, 100, 0, 0)
         HidDevice.Write(BufferOut)
         emptybuffer()
     End Sub
