@@ -151,8 +151,7 @@ Partial Public Class main_frm
     ''' <summary>
     ''' The heater level is sent on mouse release rather than during Scroll, so a drag sends one
     ''' command with the final value instead of one per tick. Codes 75, 74, 73 and 72 address
-    ''' heaters 1 to 4 on TrackBar2 to TrackBar5. A byte holds 0..255, and the
-    ''' presets use 0..100.
+    ''' heaters 1 to 4 on TrackBar2 to TrackBar5. A byte holds 0..255, and the presets use 0..100.
     ''' </summary>
     Private Sub TrackBar2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrackBar2.MouseUp
 
